@@ -39,15 +39,15 @@ Public Class Dietary_GlobalAssessmentScoring
     Dim patType As String = ""
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        hdnMaxDate.Value = DateTime.Now.AddDays(1).ToString("yyyy/M/dd", CultureInfo.InvariantCulture)
+        If Request("AdmitDate") <> "" Then
+            hdnMinDate.Value = Request("AdmitDate")
+            patType = "IP"
+        ElseIf Request("VisitDate") <> "" Then
+            hdnMinDate.Value = Request("VisitDate")
+            patType = "OP"
+        End If
         If Not IsPostBack Then
-            hdnMaxDate.Value = DateTime.Now.AddDays(1).ToString("yyyy/M/dd", CultureInfo.InvariantCulture)
-            If Request("AdmitDate") <> "" Then
-                hdnMinDate.Value = Request("AdmitDate")
-                patType = "IP"
-            ElseIf Request("VisitDate") <> "" Then
-                hdnMinDate.Value = Request("VisitDate")
-                patType = "OP"
-            End If
             Call LoadData()
         End If
     End Sub

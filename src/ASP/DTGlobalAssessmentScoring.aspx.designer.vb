@@ -10,6 +10,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class dietary_dtglobalassessmentscoring_aspx
     Inherits Global.Dietary_GlobalAssessmentScoring
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -94,7 +95,7 @@ Public Class dietary_dtglobalassessmentscoring_aspx
         __w.Write(vbCrLf & "    <script type=""text/javascript"" src=""../jqueryui/js/jquery-1.9.0.js""></script>" & vbCrLf & "    <script type=""text/javascript"" src=""../jqueryui/js/jquery-ui-1.10.0.custom.js""></script>" & vbCrLf & "    ")
         parameterContainer.Controls(3).RenderControl(__w)
         Me.WriteUTF8ResourceString(__w, 0, 943, True)
-        __w.Write(DateTime.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
+        __w.Write(DateTime.Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
         __w.Write("');" & vbCrLf & "            }" & vbCrLf & "            if ('")
         __w.Write(HttpUtility.JavaScriptStringEncode(Request("VisitDate")))
         __w.Write("' == """") {" & vbCrLf & vbCrLf & "                $('#hdnMinDate').val('")
@@ -755,7 +756,7 @@ Public Class dietary_dtglobalassessmentscoring_aspx
     Private Function __BuildControlupdate1() As UpdatePanel
         Dim ctrl As New UpdatePanel()
         Me.update1 = ctrl
-        ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control6))
+        Me.__BuildControl__control6(ctrl.ContentTemplateContainer)
         ctrl.ID = "update1"
         Me.__BuildControl__control35(ctrl.Triggers)
         Return ctrl
