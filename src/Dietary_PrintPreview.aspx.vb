@@ -28,13 +28,14 @@ Public Class Dietary_PrintPreview
         Dim html As New StringBuilder
         Dim total As Integer = 0
         Dim noLabel As String = "Visit No"
+        Dim noColumn As String = "VSC_SLNO"
+        Dim score As Integer
 
         If Request("OPIP") = "IP" Then
             noLabel = "IP No"
-            dt = bllScore.GetSubglobalAssessment(" PT_NO = @p0 AND IP_NO = @p1", Request("Pt_No"), Request("VisitNo"))
-        Else
-            dt = bllScore.GetSubglobalAssessment(" PT_NO = @p0 AND VSC_SLNO = @p1", Request("Pt_No"), Request("VisitNo"))
+            noColumn = "IP_NO"
         End If
+        dt = bllScore.GetSubglobalAssessment(" PT_NO = @p0 AND " & noColumn & " = @p1", Request("Pt_No"), Request("VisitNo"))
         html.Append("<!DOCTYPE html><html><head><title>Subjective Global Assessment Scoring Form(ADULTS)</title></head><body>")
         html.Append("<h3>Subjective Global Assessment Scoring Form(ADULTS)</h3>")
         html.Append("<p>Patient No: " & HttpUtility.HtmlEncode(Request("Pt_No")) & "<br />" & noLabel & ": " & HttpUtility.HtmlEncode(Request("VisitNo")))
@@ -44,8 +45,9 @@ Public Class Dietary_PrintPreview
             html.Append("<br />Date: " & Gen.GetDateString(CType(dt.Rows(0).Item("SAD_EDDATE"), Date), "dd/MM/yyyy") & "</p>")
             html.Append("<table border=""1"" cellpadding=""6"" style=""border-collapse: collapse;"">")
             For i As Integer = 0 To Items.GetUpperBound(0)
-                total = total + CType(dt.Rows(0).Item(Items(i, 0)), Integer)
-                html.Append("<tr><td>" & Items(i, 1) & "</td><td>" & dt.Rows(0).Item(Items(i, 0)).ToString() & "</td></tr>")
+                score = CType(dt.Rows(0).Item(Items(i, 0)), Integer)
+                total = total + score
+                html.Append("<tr><td>" & Items(i, 1) & "</td><td>" & score & "</td></tr>")
             Next
             html.Append("<tr><th>Total Score</th><th>" & total & "</th></tr></table>")
             html.Append("<script type=""text/javascript"">window.print();</script>")
