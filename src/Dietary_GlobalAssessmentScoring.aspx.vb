@@ -103,6 +103,7 @@ Public Class Dietary_GlobalAssessmentScoring
             End If
             Return True
         Catch ex As Exception
+            Gen.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function
@@ -117,6 +118,7 @@ Public Class Dietary_GlobalAssessmentScoring
         Dim Gen As New GenFunction
         Dim cnt As Integer = 0
         Dim frmDate As DateTime
+        Dim txtDate As DateTime
 
         Try
             dtoScore.PT_No = Request("PT_NO")
@@ -124,7 +126,7 @@ Public Class Dietary_GlobalAssessmentScoring
             dtoScore.US_Code = CType(Session("UserCode"), String)
             dtoScore.mh_code = CType(Session("HoCode"), String)
             Gen.ConvertToDate(hdntxtfrom.Value, frmDate, "dd/MM/yyyy")
-            DateTime.TryParseExact(txt_frmDate.Value.ToString(), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, frmDate)
+            If DateTime.TryParseExact(txt_frmDate.Value.ToString(), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, txtDate) Then frmDate = txtDate
             If Request("VisitNo") <> "" Then
                 dtoScore.VSC_SLNO = Request("VisitNo")
             End If
